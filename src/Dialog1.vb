@@ -1,0 +1,48 @@
+Imports System.Net.Mail
+Public Class Dialog1
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+
+        'Envoi du bug
+        Dim ContenuMessage As New MailMessage
+
+        Try
+
+            'MAIL VERS L'ADMINISTRATEUR
+            ContenuMessage.Subject = "Rapport de Bug de ZENRETIX SM 2 - Version 2.6"
+            ' MailAddress throws on empty or malformed input, so a bad address ends up in the
+            ' Catch below, whose message asks the user to check it.
+            ContenuMessage.From = New MailAddress(TextBox1.Text) 'Expéditeur
+            ContenuMessage.Body = "Contenu du message: " & RichTextBox1.Text & "    Nom/Prénom: " & TextBox2.Text & "    Envoyé par: [ " & TextBox1.Text & " ]"
+            ContenuMessage.To.Add(New MailAddress("support@bugreports.example", "Crashs Analysis Service"))
+
+            'MSN ou Hotmail
+            Dim Msn As New SmtpClient("smtp.live.com", 587)
+            ' SmtpClient upgrades port 587 with STARTTLS.
+            Msn.EnableSsl = True
+            Msn.Credentials = New System.Net.NetworkCredential("YOUR_SMTP_USER", "YOUR_SMTP_PASSWORD")
+            Msn.Send(ContenuMessage)
+            MsgBox("Votre rapport à bien été envoyé! Nous y répondrons dans un délais de 48h.", MsgBoxStyle.Information, "Confirmation d'envoi")
+
+            ContenuMessage.To.Clear()
+            ContenuMessage.Attachments.Clear()
+
+        Catch ex As Exception
+            MsgBox("Impossible d'envoyer votre rapport. Vérifiez l'exactitude de l'adresse e-mail, puis réessayez.", MsgBoxStyle.Critical, "Erreur lors de l'envoi")
+
+            ContenuMessage.To.Clear()
+            ContenuMessage.Attachments.Clear()
+
+        End Try
+
+        ' Success and failure both close with Cancel, so the caller cannot learn from DialogResult
+        ' whether the report went out.
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+
+End Class

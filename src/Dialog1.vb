@@ -21,27 +21,27 @@ Public Class Dialog1
             ContenuMessage.To.Add(New MailAddress("support@bugreports.example", "Crashs Analysis Service"))
 
             'MSN ou Hotmail
-            Dim Msn As New SmtpClient("smtp.live.com", 587)
+            ' Serveur et port: system.net/mailSettings/smtp/network dans App.config.
+            Dim Msn As New SmtpClient()
             ' SmtpClient upgrades port 587 with STARTTLS.
             Msn.EnableSsl = True
             Msn.Credentials = New System.Net.NetworkCredential("YOUR_SMTP_USER", "YOUR_SMTP_PASSWORD")
             Msn.Send(ContenuMessage)
             MsgBox("Votre rapport à bien été envoyé! Nous y répondrons dans un délais de 48h.", MsgBoxStyle.Information, "Confirmation d'envoi")
+            Me.DialogResult = System.Windows.Forms.DialogResult.OK
 
             ContenuMessage.To.Clear()
             ContenuMessage.Attachments.Clear()
 
         Catch ex As Exception
             MsgBox("Impossible d'envoyer votre rapport. Vérifiez l'exactitude de l'adresse e-mail, puis réessayez.", MsgBoxStyle.Critical, "Erreur lors de l'envoi")
+            Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
 
             ContenuMessage.To.Clear()
             ContenuMessage.Attachments.Clear()
 
         End Try
 
-        ' Success and failure both close with Cancel, so the caller cannot learn from DialogResult
-        ' whether the report went out.
-        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub
 

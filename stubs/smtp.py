@@ -35,10 +35,5 @@ controller = Controller(Mailbox(maildir), hostname="localhost", port=port, tls_c
                         require_starttls=True, auth_required=True, authenticator=authenticate)
 controller.start()
 print("prêt", flush=True)
-signal.signal(signal.SIGTERM, lambda *_: sys.exit(0))
-try:
-    signal.pause()
-except KeyboardInterrupt:
-    pass
-finally:
-    controller.stop()
+signal.signal(signal.SIGINT, signal.SIG_DFL)
+signal.pause()

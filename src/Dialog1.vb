@@ -22,27 +22,31 @@ Public Class Dialog1
 
             'MSN ou Hotmail
             ' Serveur et port: system.net/mailSettings/smtp/network dans App.config.
-            Dim Msn As New SmtpClient()
-            ' SmtpClient upgrades port 587 with STARTTLS.
-            Msn.EnableSsl = True
-            Msn.Credentials = New System.Net.NetworkCredential("YOUR_SMTP_USER", "YOUR_SMTP_PASSWORD")
-            Msn.Send(ContenuMessage)
+            Using Msn As New SmtpClient()
+                ' SmtpClient upgrades port 587 with STARTTLS.
+                Msn.EnableSsl = True
+                Msn.Credentials = New System.Net.NetworkCredential("YOUR_SMTP_USER", "YOUR_SMTP_PASSWORD")
+                Msn.Send(ContenuMessage)
+            End Using
             MsgBox("Votre rapport à bien été envoyé! Nous y répondrons dans un délais de 48h.", MsgBoxStyle.Information, "Confirmation d'envoi")
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
+            Me.Close()
 
             ContenuMessage.To.Clear()
             ContenuMessage.Attachments.Clear()
 
         Catch ex As Exception
-            MsgBox("Impossible d'envoyer votre rapport. Vérifiez l'exactitude de l'adresse e-mail, puis réessayez.", MsgBoxStyle.Critical, "Erreur lors de l'envoi")
-            Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+            ' Le dialogue reste ouvert pour corriger et réessayer sans perdre le rapport.
+            If TypeOf ex Is SmtpException Then
+                MsgBox("Impossible d'envoyer votre rapport : " & ex.GetBaseException().Message, MsgBoxStyle.Critical, "Erreur lors de l'envoi")
+            Else
+                MsgBox("Impossible d'envoyer votre rapport. Vérifiez l'exactitude de l'adresse e-mail, puis réessayez.", MsgBoxStyle.Critical, "Erreur lors de l'envoi")
+            End If
 
             ContenuMessage.To.Clear()
             ContenuMessage.Attachments.Clear()
 
         End Try
-
-        Me.Close()
     End Sub
 
 End Class

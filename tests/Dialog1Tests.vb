@@ -99,12 +99,15 @@ Public Class Dialog1Tests
     <Fact>
     Public Sub AdresseVide_AfficheLErreurEtNEnvoieRien()
         Dim Avant = Serveur.Messages().Length
-        Dim Dialogue As New AlvoDex.Dialog1
-        Dialogue.Show()
-        Dialogue.RichTextBox1.Text = "Plantage"
+        Using Dialogue As New AlvoDex.Dialog1
+            Dialogue.Show()
+            Dialogue.RichTextBox1.Text = "Plantage"
 
-        Assert.Equal("Erreur lors de l'envoi", Cliquer(Dialogue.OK_Button))
-        Assert.Equal(System.Windows.Forms.DialogResult.Cancel, Dialogue.DialogResult)
-        Assert.Equal(Avant, Serveur.Messages().Length)
+            Assert.Equal("Erreur lors de l'envoi", Cliquer(Dialogue.OK_Button))
+            ' Le dialogue reste ouvert avec le rapport tapé, pour réessayer.
+            Assert.True(Dialogue.Visible)
+            Assert.Equal("Plantage", Dialogue.RichTextBox1.Text)
+            Assert.Equal(Avant, Serveur.Messages().Length)
+        End Using
     End Sub
 End Class

@@ -14,8 +14,8 @@ Public Class Dialog1
 
             'MAIL VERS L'ADMINISTRATEUR
             ContenuMessage.Subject = "Rapport de Bug de ZENRETIX SM 2 - Version 2.6"
-            ' MailAddress throws on empty or malformed input, so a bad address ends up in the
-            ' Catch below, whose message asks the user to check it.
+            ' MailAddress lève une exception pour une adresse vide ou mal formée : le Catch
+            ' ci-dessous demande alors de vérifier l'adresse.
             ContenuMessage.From = New MailAddress(TextBox1.Text) 'Expéditeur
             ContenuMessage.Body = "Contenu du message: " & RichTextBox1.Text & "    Nom/Prénom: " & TextBox2.Text & "    Envoyé par: [ " & TextBox1.Text & " ]"
             ContenuMessage.To.Add(New MailAddress("support@bugreports.example", "Crashs Analysis Service"))
@@ -23,7 +23,7 @@ Public Class Dialog1
             'MSN ou Hotmail
             ' Serveur et port: system.net/mailSettings/smtp/network dans App.config.
             Using Msn As New SmtpClient()
-                ' SmtpClient upgrades port 587 with STARTTLS.
+                ' SmtpClient passe en STARTTLS sur le port 587.
                 Msn.EnableSsl = True
                 Msn.Credentials = New System.Net.NetworkCredential("YOUR_SMTP_USER", "YOUR_SMTP_PASSWORD")
                 Msn.Send(ContenuMessage)
